@@ -15,42 +15,52 @@ Public Class moreEdit
                 Me.Font = f
             End If
 
-            Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
-
-            If (Not regkey Is Nothing) Then
-                With regkey
-                    Dim before As String
-                    Dim after As String
-                    Dim name As String
-
-                    ListView1.BeginUpdate()
-                    ' Slots more000..more999 are read in order and a pair is shown only when both
-                    ' its Before and After values exist, so a slot with one half missing is
-                    ' skipped and later slots still load.
-                    For i As Integer = 0 To 999
-                        ' "D3" pads to three digits, e.g. i = 7 gives "more007Before".
-                        name = "more" & i.ToString("D3") & "Before"
-                        before = CType(.GetValue(name), String)
-                        If (Not before Is Nothing) Then
-                            name = "more" & i.ToString("D3") & "After"
-                            after = CType(.GetValue(name), String)
-                            If (Not after Is Nothing) Then
-                                ListView1.Items.Add(before)
-                                ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(after)
-                            End If
-                        End If
-                    Next
-
-                    ListView1.EndUpdate()
-
-                    .Close()
-                End With
-            End If
+            ListView1.BeginUpdate()
+            For Each pair As PairString In ReadPairs()
+                ListView1.Items.Add(pair.strBefore)
+                ListView1.Items(ListView1.Items.Count - 1).SubItems.Add(pair.strAfter)
+            Next
+            ListView1.EndUpdate()
             updateButtonsState()
         Catch ex As Exception
             MsgBox(mw.MJP("フォームの状態の一部または全体を読み込めません。", "Cannot read form status.") & Environment.NewLine & Environment.NewLine & ex.ToString(), MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, strTitle)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The pairs that btnOK_Click saved in the registry, in their order.
+    ''' </summary>
+    Friend Shared Function ReadPairs() As List(Of PairString)
+        Dim pairList As New List(Of PairString)
+        Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
+
+        If (Not regkey Is Nothing) Then
+            With regkey
+                Dim before As String
+                Dim after As String
+                Dim name As String
+
+                ' Slots more000..more999 are read in order and a pair is shown only when both
+                ' its Before and After values exist, so a slot with one half missing is
+                ' skipped and later slots still load.
+                For i As Integer = 0 To 999
+                    ' "D3" pads to three digits, e.g. i = 7 gives "more007Before".
+                    name = "more" & i.ToString("D3") & "Before"
+                    before = CType(.GetValue(name), String)
+                    If (Not before Is Nothing) Then
+                        name = "more" & i.ToString("D3") & "After"
+                        after = CType(.GetValue(name), String)
+                        If (Not after Is Nothing) Then
+                            pairList.Add(New PairString With {.strBefore = before, .strAfter = after})
+                        End If
+                    End If
+                Next
+
+                .Close()
+            End With
+        End If
+        Return pairList
+    End Function
 
     Private Sub ListView1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDoubleClick
         ' btnEdit_Click does not read its EventArgs, so passing Nothing is harmless.

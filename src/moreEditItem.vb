@@ -29,7 +29,7 @@ Public Class moreEditItem
         ContextMenuStrip1.Items.Clear()
 
         Dim v As String
-        Dim rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\PellaVo\mlrep\CurrentVersion")
+        Dim rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
         If rk IsNot Nothing Then
             Dim rk2 As RegistryKey = rk
             For i As Integer = 0 To 9
@@ -80,7 +80,7 @@ Public Class moreEditItem
         End If
 
         If btnSlotBtn.Name = btnLoadBefore.Name OrElse btnSlotBtn.Name = btnLoadAfter.Name Then
-            Dim rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\PellaVo\mlrep\CurrentVersion")
+            Dim rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
             If rk IsNot Nothing Then
                 TXT.Text = CStr(rk.GetValue(ITEMNAME & i, ""))
                 rk.Close()
@@ -91,7 +91,7 @@ Public Class moreEditItem
             Try
                 ' CreateSubKey opens the key or creates it. On failure, the save is skipped and
                 ' the exception text is shown.
-                Dim rk As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\PellaVo\mlrep\CurrentVersion")
+                Dim rk As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
                 If rk IsNot Nothing Then
                     rk.SetValue(ITEMNAME & i, TXT.Text)
                     rk.Close()

@@ -35,7 +35,11 @@ Public Class mw
         ' modeJP is final by now, so later MJP calls see the chosen language.
         Dim fm = New Form1
         ' Blocks until Form1 closes, then the hidden window closes itself.
-        fm.ShowDialog()
+        If My.Application.CommandLineArgs.Count = 1 Then
+            fm.RunCui(My.Application.CommandLineArgs(0))
+        Else
+            fm.ShowDialog()
+        End If
         Me.Close()
     End Sub
 End Class
