@@ -182,7 +182,9 @@ Public Class Form1
         Dim enc As System.Text.Encoding = codes(ComboBox_Encodings.SelectedIndex).enc
         If check_AutoDetect.Checked Then
             Dim detected As UtfUnknown.DetectionDetail = UtfUnknown.CharsetDetector.DetectFromBytes(bytes).Detected
-            If detected IsNot Nothing AndAlso detected.Encoding IsNot Nothing Then
+            ' Plain ASCII is read alike by every choice, and only the chosen one can write an After
+            ' beyond it.
+            If detected IsNot Nothing AndAlso detected.Encoding IsNot Nothing AndAlso detected.Encoding.CodePage <> 20127 Then
                 enc = detected.Encoding
             End If
         End If
