@@ -35,7 +35,9 @@ Public MustInherit Class TestBase
     End Function
 
     Protected Shared Sub SetValue(name As String, value As String)
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(REGKEY).SetValue(name, value)
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(REGKEY)
+            key.SetValue(name, value)
+        End Using
     End Sub
 
     ''' <summary>
@@ -52,7 +54,7 @@ Public MustInherit Class TestBase
                                        act(f)
                                    Catch ex As Exception
                                        ' Thrown here, it would reach the program's own handlers.
-                                       failures.Add(New Exception(f.GetType().Name & ": " & String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.Name & "=" & CStr(x.GetValue(f)))), ex))
+                                       failures.Add(New Exception(f.GetType().Name, ex))
                                        f.Close()
                                    End Try
                                End If
