@@ -5,7 +5,7 @@ Public Class ReplaceTests
     Public Sub ReplaceRewritesTheMatchingFilesWithTheMorePairsInOrder()
         Dim a As String = WriteFile("a.txt", "one" & vbLf & "two" & vbLf & "three" & vbLf)
         Dim b As String = WriteFile("b.txt", "nothing here" & vbLf)
-        Dim c As String = WriteFile("sub\c.txt".Replace("\", "/"), "one" & vbLf & "two" & vbLf)
+        Dim c As String = WriteFile("sub/c.txt", "one" & vbLf & "two" & vbLf)
         Dim d As String = WriteFile("d.log", "one" & vbLf & "two" & vbLf)
         SetValue("more000Before", "three")
         SetValue("more000After", "3")
@@ -59,7 +59,7 @@ Public Class ReplaceTests
         Dim fSjis As String = WriteFile("sjis.txt", text, sjis)
         Dim fEuc As String = WriteFile("euc.txt", text, euc)
         Dim fBom As String = WriteFile("bom.txt", text, New System.Text.UTF8Encoding(True))
-        Dim fAscii As String = WriteFile("ascii.txt", "置換前".Length.ToString() & vbLf, sjis)
+        Dim fAscii As String = WriteFile("ascii.txt", "abc" & vbLf)
         Dim fm As Form1 = ShowForm1()
         fm.TextBox_Before.Text = "置換前"
         fm.TextBox_After.Text = "置換後"
@@ -71,10 +71,8 @@ Public Class ReplaceTests
 
         ' Detected: each file as it is, the BOM kept; ASCII alone takes the chosen UTF-8.
         File.WriteAllText(fSjis, text, sjis)
-        File.WriteAllText(fAscii, "abc" & vbLf)
         fm.ComboBox_Encodings.SelectedIndex = 3
         fm.check_AutoDetect.Checked = True
-        fm.TextBox_Before.Text = "置換前"
         Assert.Equal("3/3", PressReplace(fm))
         Dim want As String = text.Replace("置換前", "置換後")
         Assert.Equal(sjis.GetBytes(want), File.ReadAllBytes(fSjis))
