@@ -40,7 +40,7 @@ Public Class moreEdit
                 Dim after As String
                 Dim name As String
 
-                ' Slots more000..more999 are read in order and a pair is shown only when both
+                ' Slots more000..more999 are read in order and a pair is taken only when both
                 ' its Before and After values exist, so a slot with one half missing is
                 ' skipped and later slots still load.
                 For i As Integer = 0 To 999
