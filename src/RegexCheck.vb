@@ -93,15 +93,13 @@ Public Class RegexCheck
             ' The search resumes at the end of the current selection, or at the caret if nothing
             ' is selected.
             Dim ind = txtTargetText.SelectionStart + txtTargetText.SelectionLength
-            ' Matching only the text after the selection lets anchors such as ^ and \A treat that
-            ' point as the start, and makes m.Index relative to ind.
-            Dim m = Regex.Match(txtTargetText.Text.Substring(ind), strPattern, reOption)
+            ' The whole text is matched from ind, so anchors such as ^ and \A and lookbehinds see
+            ' the text before ind, as in the replacement, and m.Index is a whole-text offset.
+            Dim m = New Regex(strPattern, reOption).Match(txtTargetText.Text, ind)
             If m.Success Then
                 '一致する部分が見つかった時
                 txtTargetText.Focus()
-                ' Shift back to whole-text offsets: a selection starting at 5 of length 3 gives
-                ' ind 8, and a match at 2 in the remainder selects from 10.
-                txtTargetText.Select(ind + m.Index, m.Length)
+                txtTargetText.Select(m.Index, m.Length)
                 txtTargetText.ScrollToCaret()
             Else
                 '一致する部分が見つからなかった時

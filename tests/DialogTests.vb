@@ -103,10 +103,16 @@ Public Class DialogTests
                                           box.Close()
                                       End Sub)
                          rc.btnNext.PerformClick()
+                         ' Find next sees the text before the selection, so ^ does not match there.
+                         rc.TextBox_Before.Text = "^a|b"
+                         rc.txtTargetText.Text = "aab"
+                         rc.btnSearch.PerformClick()
+                         rc.btnNext.PerformClick()
+                         found.Add(rc.txtTargetText.SelectionStart & ":" & rc.txtTargetText.SelectedText)
                          rc.btnClose.PerformClick()
                      End Sub)
         fm.Button_RegexCheck.PerformClick()
-        Assert.Equal({"B1", "4:b2", "none"}, found)
+        Assert.Equal({"B1", "4:b2", "none", "2:b"}, found)
         fm.Close()
     End Sub
 
