@@ -184,7 +184,7 @@ Public Class RegexCheck
 
         ' Only slot items begin with "Slot"; any other item ends here without touching the text
         ' box or registry.
-        If e.ClickedItem.Text.Substring(0, 4) <> "Slot" Then
+        If Not e.ClickedItem.Text.StartsWith("Slot") Then
             '「キャンセル」を押した場合，なにもおこらず終了
             Exit Sub
         End If

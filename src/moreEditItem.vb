@@ -60,7 +60,7 @@ Public Class moreEditItem
 
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
         ' The Cancel item does not start with "Slot", so clicking it does nothing.
-        If e.ClickedItem.Text.Substring(0, 4) <> "Slot" Then
+        If Not e.ClickedItem.Text.StartsWith("Slot") Then
             Exit Sub
         End If
 

@@ -69,6 +69,8 @@ Public Class DialogTests
         rc.btnLoadBefore.PerformClick()
         Assert.Equal("Slot3:a+" & vbLf & "b", rc.ContextMenuStrip1.Items(3).Text)
         ClickSlot(rc.ContextMenuStrip1, 3)
+        ' A click on the separator (item 10) changes nothing, in either dialog.
+        ClickSlot(rc.ContextMenuStrip1, 10)
         Assert.Equal("a+" & vbLf & "b", rc.TextBox_Before.Text)
 
         rc.TextBox_Before.Text = "c*"
@@ -76,6 +78,7 @@ Public Class DialogTests
         ClickSlot(rc.ContextMenuStrip1, 5)
         item.btnLoadBefore.PerformClick()
         ClickSlot(item.ContextMenuStrip1, 5)
+        ClickSlot(item.ContextMenuStrip1, 10)
         Assert.Equal("c*", item.txtBefore.Text)
         ' The After slots are others.
         item.btnLoadAfter.PerformClick()
