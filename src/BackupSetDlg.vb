@@ -14,6 +14,8 @@ Public Class BackupSetDlg
         Else
             RadioButton_CpFolder.Checked = True
         End If
+        ' The suffix option is checked from the start, so no change event sets the folder controls.
+        RadioButton_CpFolder_CheckedChanged(sender, e)
 
         TextBox_BakFolder.Text = f1.strBakFolder
 
@@ -26,7 +28,7 @@ Public Class BackupSetDlg
     End Sub
 
     ''' <summary>
-    ''' Runs only on a change of state, including when Load selects the copy option.
+    ''' Runs on a change of state, and from Load for the stored option.
     ''' </summary>
     Private Sub RadioButton_CpFolder_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_CpFolder.CheckedChanged
 

@@ -45,21 +45,21 @@ Public Class SelectFilesListDlg
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
-        ' Rebuilt in list order. If nothing is ticked, the dialog stays open so the user can tick
-        ' files or press Cancel.
+        ' Rebuilt in list order. If nothing is ticked, the owner's list stays as it was and the
+        ' dialog stays open so the user can tick files or press Cancel.
+        If Me.lvTargetFiles.CheckedItems.Count = 0 Then
+            MsgBox(MJP("置換対象ファイルを選択して下さい。" + vbCrLf + _
+               "置換をやめる場合は、「キャンセル」ボタンを押して下さい。", "Select files you want to replace."),
+                    MsgBoxStyle.Exclamation, MJP("置換対象ファイル選択", "Select files you want to replace"))
+            Exit Sub
+        End If
+
         Me.fOwner.aryTargetFiles.Clear()
         For Each lvi As ListViewItem In Me.lvTargetFiles.Items
             If lvi.Checked Then
                 Me.fOwner.aryTargetFiles.Add(lvi.Text)
             End If
         Next
-
-        If Me.fOwner.aryTargetFiles.Count = 0 Then
-            MsgBox(MJP("置換対象ファイルを選択して下さい。" + vbCrLf + _
-               "置換をやめる場合は、「キャンセル」ボタンを押して下さい。", "Select files you want to replace."),
-                    MsgBoxStyle.Exclamation, MJP("置換対象ファイル選択", "Select files you want to replace"))
-            Exit Sub
-        End If
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
 

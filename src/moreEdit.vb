@@ -81,6 +81,7 @@ Public Class moreEdit
                 ListView1.SelectedItems(0).SubItems(0).Text = edtDialog.txtBefore.Text
                 ListView1.SelectedItems(0).SubItems(1).Text = edtDialog.txtAfter.Text
             End If
+            edtDialog.Dispose()
             updateButtonsState()
         End If
     End Sub
@@ -99,6 +100,7 @@ Public Class moreEdit
 
                 updateButtonsState()
             End If
+            appdDialog.Dispose()
         End If
     End Sub
 
@@ -291,10 +293,10 @@ Public Class moreEdit
 
                 Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(List(Of PairString)))
                 ' FileMode.Create overwrites an existing file of the same name.
-                Dim fs As New System.IO.FileStream(SaveFileDialog1.FileName, System.IO.FileMode.Create)
+                Using fs As New System.IO.FileStream(SaveFileDialog1.FileName, System.IO.FileMode.Create)
 
-                serializer.Serialize(fs, pairList)
-                fs.Close()
+                    serializer.Serialize(fs, pairList)
+                End Using
             End If
 
         Catch ex As Exception
@@ -327,6 +329,12 @@ Public Class moreEdit
                     pairList = DirectCast(obj, List(Of PairString))
 
                 End Using
+
+                ' 1000 items fill registry slots 000 to 999, as in btnAppend_Click.
+                If (pairList.Count > 1000) Then
+                    MsgBox(mw.MJP("これ以上は追加できません。", "Cannot add an item."), MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, mw.MJP("インポート", "Import"))
+                    Exit Sub
+                End If
 
                 ' The list is cleared only after deserializing succeeds, so a bad file leaves the
                 ' current items in place.
