@@ -4,7 +4,7 @@ Public Class ComboBoxAdd
     ''' Moves text to the top and keeps at most 16 entries. Example: an item at index 5 is removed
     ''' and reinserted at 0; a new item added to 16 entries pushes the old 16th out.
     ''' </summary>
-    Shared Sub a(ByVal cb As ComboBox, ByVal text As String)
+    Shared Sub AddToTop(ByVal cb As ComboBox, ByVal text As String)
 
         Dim i As Integer
 
@@ -30,26 +30,24 @@ Public Class ComboBoxAdd
     ''' Returns False, with only the default listed, when the key or value is missing. The stored
     ''' value must be a string array or the cast fails.
     ''' </summary>
-    Public Shared Function ComboBoxLoad(ByVal cb As ComboBox, ByVal txtRegKey As String, ByVal txtRegValue As String, ByVal txtDefalut As String) As Boolean
+    Public Shared Function ComboBoxLoad(ByVal cb As ComboBox, ByVal txtRegKey As String, ByVal txtRegValue As String, ByVal txtDefault As String) As Boolean
 
         cb.Items.Clear()
 
-        Dim reg As Microsoft.Win32.RegistryKey
-        Dim reg1 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(txtRegKey)
+        Dim reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(txtRegKey)
 
-        If reg1 Is Nothing Then
+        If reg Is Nothing Then
 
-            cb.Items.Add(txtDefalut)
+            cb.Items.Add(txtDefault)
             Return False
         Else
-            reg = reg1
 
             'レジストリから値を読み込む
-            Dim fs As String() = DirectCast(reg1.GetValue(txtRegValue), String())
+            Dim fs As String() = DirectCast(reg.GetValue(txtRegValue), String())
 
             Dim val As Boolean = True
             If fs Is Nothing Then
-                cb.Items.Add(txtDefalut)
+                cb.Items.Add(txtDefault)
 
                 val = False
             Else

@@ -114,8 +114,8 @@ Public Class Form1
             Exit Sub
         End If
 
-        ComboBoxAdd.a(TextBox_FolderName, strFolder)
-        ComboBoxAdd.a(TextBox_FileName, strFileName)
+        ComboBoxAdd.AddToTop(TextBox_FolderName, strFolder)
+        ComboBoxAdd.AddToTop(TextBox_FileName, strFileName)
 
         Dim pairs As List(Of PairString) = moreEdit.ReadPairs()
         pairs.Insert(0, New PairString With {.strBefore = TextBox_Before.Text, .strAfter = TextBox_After.Text})
