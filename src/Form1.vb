@@ -184,7 +184,7 @@ Public Class Form1
             Dim detected As UtfUnknown.DetectionDetail = UtfUnknown.CharsetDetector.DetectFromBytes(bytes).Detected
             ' Plain ASCII is read alike by every choice, and only the chosen one can write an After
             ' beyond it.
-            If detected IsNot Nothing AndAlso detected.Encoding IsNot Nothing AndAlso detected.Encoding.CodePage <> 20127 Then
+            If detected IsNot Nothing AndAlso detected.Encoding IsNot Nothing AndAlso detected.Encoding.CodePage <> System.Text.Encoding.ASCII.CodePage Then
                 enc = detected.Encoding
             End If
         End If
