@@ -9,10 +9,7 @@ Public Class moreEdit
         Try
             ' The Yu Gothic UI font is applied only in Japanese mode on Windows 10 or later.
             If (mw.modeJP AndAlso (Environment.OSVersion.Version.Major >= 10)) Then
-                Dim f As Font
-
-                f = New Font("Yu Gothic UI", 9)
-                Me.Font = f
+                Me.Font = New Font("Yu Gothic UI", 9)
             End If
 
             ListView1.BeginUpdate()
@@ -201,28 +198,24 @@ Public Class moreEdit
             Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
 
             With regkey
-                Dim before As String
-                Dim after As String
-                Dim name As String
+                Dim beforeName As String
+                Dim afterName As String
 
                 ' Every slot is deleted before the current items are written, so pairs removed in
                 ' this dialog leave no old values behind. The False argument means a missing value
                 ' raises no error.
                 For i As Integer = 0 To 999
-                    name = "more" & i.ToString("D3") & "Before"
-                    .DeleteValue(name, False)
-                    ' These two variables hold value names here, not the text of the pair.
-                    before = name
+                    beforeName = "more" & i.ToString("D3") & "Before"
+                    .DeleteValue(beforeName, False)
 
-                    name = "more" & i.ToString("D3") & "After"
-                    .DeleteValue(name, False)
-                    after = name
+                    afterName = "more" & i.ToString("D3") & "After"
+                    .DeleteValue(afterName, False)
 
                     ' Items at index 1000 and above would have no slot, which is why append
                     ' refuses past 1000 items.
                     If (ListView1.Items.Count > i) Then
-                        .SetValue(before, ListView1.Items(i).SubItems(0).Text)
-                        .SetValue(after, ListView1.Items(i).SubItems(1).Text)
+                        .SetValue(beforeName, ListView1.Items(i).SubItems(0).Text)
+                        .SetValue(afterName, ListView1.Items(i).SubItems(1).Text)
                     End If
                 Next
 
@@ -318,15 +311,13 @@ Public Class moreEdit
 
                 ' ファイルの読み込み, デシリアライズ
 
-                Dim pairList As List(Of PairString) = New List(Of PairString)
-                Dim obj As Object
+                Dim pairList As List(Of PairString)
 
                 xmlDoc.Load(OpenFileDialog1.FileName)
 
                 Using xnr As New Xml.XmlNodeReader(xmlDoc.DocumentElement)
 
-                    obj = serializer.Deserialize(xnr)
-                    pairList = DirectCast(obj, List(Of PairString))
+                    pairList = DirectCast(serializer.Deserialize(xnr), List(Of PairString))
 
                 End Using
 

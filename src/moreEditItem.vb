@@ -31,10 +31,9 @@ Public Class moreEditItem
         Dim v As String
         Dim rk As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\BradaVoAns\mlrep\CurrentVersion")
         If rk IsNot Nothing Then
-            Dim rk2 As RegistryKey = rk
             For i As Integer = 0 To 9
                 ' A missing slot shows "(None)" here but loads as an empty string.
-                v = rk2.GetValue(ITEMNAME & i, "(None)")
+                v = rk.GetValue(ITEMNAME & i, "(None)")
                 ' This is only a one-line preview, cut to 32 characters before line breaks are
                 ' replaced. Loading reads the full value again from the registry.
                 If v.Length > 32 Then
@@ -44,8 +43,7 @@ Public Class moreEditItem
 
                 ContextMenuStrip1.Items.Add("Slot" & i & ":" & v)
             Next
-            rk2.Close()
-            rk2 = Nothing
+            rk.Close()
         Else
             For i As Integer = 0 To 9
                 ContextMenuStrip1.Items.Add("Slot" & i & ":(None)")
@@ -114,8 +112,7 @@ Public Class moreEditItem
 
     Private Sub moreEditItem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If mw.modeJP AndAlso Environment.OSVersion.Version.Major >= 10 Then
-            Dim f As New Font("Yu Gothic UI", 9)
-            Me.Font = f
+            Me.Font = New Font("Yu Gothic UI", 9)
         End If
     End Sub
 End Class
