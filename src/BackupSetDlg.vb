@@ -21,8 +21,7 @@ Public Class BackupSetDlg
 
         If mw.modeJP AndAlso Environment.OSVersion.Version.Major >= 10 Then
             'フォント
-            Dim font_mg As New Font("Yu Gothic UI", 9)
-            Me.Font = font_mg
+            Me.Font = New Font("Yu Gothic UI", 9)
         End If
 
     End Sub

@@ -121,7 +121,7 @@ Public Class RegexCheck
 
     'ヘルプボタンクリック
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        Help.ShowHelp(CType(Me, Control), Form1.strHelpFileName, HelpNavigator.Topic, "_RESOURCE\HLP000006.html")
+        Help.ShowHelp(Me, Form1.strHelpFileName, HelpNavigator.Topic, "_RESOURCE\HLP000006.html")
     End Sub
 
     'スロット[登録]，[呼出し]ボタンクリック
@@ -237,8 +237,7 @@ Public Class RegexCheck
     Private Sub RegexCheck_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The font is switched only in Japanese mode on Windows 10 or later.
         If mw.modeJP AndAlso Environment.OSVersion.Version.Major >= 10 Then
-            Dim fDesign = New Font("Yu Gothic UI", 9)
-            Me.Font = fDesign
+            Me.Font = New Font("Yu Gothic UI", 9)
         End If
     End Sub
 End Class

@@ -30,8 +30,7 @@ Public Class ResultDlg
 
     Private Sub ResultDlg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If mw.modeJP AndAlso Environment.OSVersion.Version.Major >= 10 Then
-            Dim fDesign = New Font("Yu Gothic UI", 9)
-            Me.Font = fDesign
+            Me.Font = New Font("Yu Gothic UI", 9)
         End If
     End Sub
 End Class

@@ -22,8 +22,7 @@ Public Class SelectFilesListDlg
             Me.lvTargetFiles.Items.Add(lvi)
         Next
         If modeJP AndAlso Environment.OSVersion.Version.Major >= 10 Then
-            Dim fYugo As New Font("Yu Gothic UI", 9)
-            Me.Font = fYugo
+            Me.Font = New Font("Yu Gothic UI", 9)
         End If
         Me.lvTargetFiles.EndUpdate()
     End Sub
